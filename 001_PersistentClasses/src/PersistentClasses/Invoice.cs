@@ -1,0 +1,164 @@
+using System;
+using Telerik.OpenAccess;
+
+namespace PersistentClasses
+{
+    [Persistent]
+    public class Invoice
+    {
+        private int orderID;
+        private string customerName;
+        private DateTime orderDate;
+        private DateTime? shippedDate;
+        private int productID;
+        private string productName;
+        private decimal unitPrice;
+        private short quantity;
+        private float discount;
+        private decimal extendedPrice;
+        private decimal freight;
+
+        [FieldAlias("orderID")]
+        public int OrderID
+        {
+            get
+            {
+                return this.orderID;
+            }
+            set
+            {
+                this.orderID = value;
+            }
+        }
+
+        [FieldAlias("customerName")]
+        public string CustomerName
+        {
+            get
+            {
+                return this.customerName;
+            }
+            set
+            {
+                this.customerName = value;
+            }
+        }
+
+        [FieldAlias("orderDate")]
+        public DateTime OrderDate
+        {
+            get
+            {
+                return this.orderDate;
+            }
+            set
+            {
+                this.orderDate = value;
+            }
+        }
+
+        [FieldAlias("shippedDate")]
+        public DateTime? ShippedDate
+        {
+            get
+            {
+                return this.shippedDate;
+            }
+            set
+            {
+                this.shippedDate = value;
+            }
+        }
+
+        [FieldAlias("productID")]
+        public int ProductID
+        {
+            get
+            {
+                return this.productID;
+            }
+            set
+            {
+                this.productID = value;
+            }
+        }
+
+        [FieldAlias("productName")]
+        public string ProductName
+        {
+            get
+            {
+                return this.productName;
+            }
+            set
+            {
+                this.productName = value;
+            }
+        }
+
+        [FieldAlias("unitPrice")]
+        public decimal UnitPrice
+        {
+            get
+            {
+                return this.unitPrice;
+            }
+            set
+            {
+                this.unitPrice = value;
+            }
+        }
+
+        [FieldAlias("quantity")]
+        public short Quantity
+        {
+            get
+            {
+                return this.quantity;
+            }
+            set
+            {
+                this.quantity = value;
+            }
+        }
+
+        [FieldAlias("discount")]
+        public float Discount
+        {
+            get
+            {
+                return this.discount;
+            }
+            set
+            {
+                this.discount = value;
+            }
+        }
+
+        [FieldAlias("extendedPrice")]
+        public decimal ExtendedPrice
+        {
+            get
+            {
+                return this.extendedPrice;
+            }
+            set
+            {
+                this.extendedPrice = value;
+            }
+        }
+
+        [FieldAlias("freight")]
+        public decimal Freight
+        {
+            get
+            {
+                return this.freight;
+            }
+            set
+            {
+                this.freight = value;
+            }
+        }
+    }
+}
