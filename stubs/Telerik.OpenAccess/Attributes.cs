@@ -14,16 +14,14 @@ namespace Telerik.OpenAccess
     }
 
     /// <summary>
-    /// Names the field that a property stands for.
+    /// Names the field that a property stands for. Columns fill fields by their names, so nothing
+    /// here reads the alias.
     /// </summary>
     [AttributeUsage(AttributeTargets.Property)]
     public class FieldAliasAttribute : Attribute
     {
         public FieldAliasAttribute(string fieldName)
         {
-            this.FieldName = fieldName;
         }
-
-        public string FieldName { get; private set; }
     }
 }
