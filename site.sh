@@ -18,6 +18,7 @@ start() {
     mkdir -p "$run/temp"
     cat > "$run/nginx.conf" <<EOF
 pid $run/nginx.pid;
+user $(id -un) $(id -gn);
 error_log $run/nginx-error.log;
 events {}
 http {
