@@ -17,20 +17,20 @@ start() {
     [ -f "$site/App_Data/backend.db" ] || sqlite3 "$site/App_Data/backend.db" < "$site/App_Data/schema.sql"
     mkdir -p "$run/temp"
     cat > "$run/nginx.conf" <<EOF
-pid $run/nginx.pid;
+pid "$run/nginx.pid";
 user $(id -un) $(id -gn);
-error_log $run/nginx-error.log;
+error_log "$run/nginx-error.log";
 events {}
 http {
     access_log off;
-    client_body_temp_path $run/temp/body;
-    fastcgi_temp_path $run/temp/fastcgi;
-    proxy_temp_path $run/temp/proxy;
-    uwsgi_temp_path $run/temp/uwsgi;
-    scgi_temp_path $run/temp/scgi;
+    client_body_temp_path "$run/temp/body";
+    fastcgi_temp_path "$run/temp/fastcgi";
+    proxy_temp_path "$run/temp/proxy";
+    uwsgi_temp_path "$run/temp/uwsgi";
+    scgi_temp_path "$run/temp/scgi";
     server {
         listen 127.0.0.1:$port;
-        root $site;
+        root "$site";
         location / {
             fastcgi_pass 127.0.0.1:$fastcgi_port;
             include /etc/nginx/fastcgi_params;

@@ -71,6 +71,35 @@ Public Class SiteTests
         Assert.DoesNotContain("Page$", page)
     End Sub
 
+    ''' <summary>
+    ''' Runs a one-line bash script and fails the test if it fails.
+    ''' </summary>
+    Private Shared Sub Bash(ByVal script As String)
+        Using shell As Process = Process.Start(New ProcessStartInfo("bash") With {.UseShellExecute = False, .RedirectStandardInput = True})
+            shell.StandardInput.WriteLine(script)
+            shell.StandardInput.Close()
+            shell.WaitForExit()
+            Assert.Equal(0, shell.ExitCode)
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' The start writes its folder's path into nginx's configuration; a space in that path must not stop it.
+    ''' </summary>
+    <Fact>
+    Public Sub TheStartServesThePageFromAFolderWhoseNameHasASpace()
+        Dim root As String = IO.Path.GetFullPath(IO.Path.Combine(New Uri(GetType(SiteTests).Assembly.CodeBase).LocalPath, "..", "..", ".."))
+        Dim copy As String = IO.Path.Combine(IO.Path.GetTempPath(), "site copy")
+        Try
+            Bash(String.Format("rm -rf '{1}' && mkdir '{1}' && tar -C '{0}' --exclude=.git --exclude=.run --exclude=bin --exclude=obj --exclude='*.db' -c . | tar -x -C '{1}' && PORT=8081 FASTCGI_PORT=9001 '{1}/site.sh' start", root, copy))
+            Using client As New WebClient()
+                Assert.Equal(ViewTexts, Matches(client.DownloadString("http://127.0.0.1:8081/default.aspx"), "<option[^>]*>([^<]*)</option>"))
+            End Using
+        Finally
+            Bash(String.Format("'{0}/site.sh' stop; rm -rf '{0}'", copy))
+        End Try
+    End Sub
+
     <Fact>
     Public Sub ChoosingAViewShowsTheRowsTheDatabaseComputes()
         Dim page As String = Choose(Open(), "CategorySalesFor1997")
