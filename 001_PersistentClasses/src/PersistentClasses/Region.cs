@@ -36,66 +36,66 @@ namespace PersistentClasses
 		/// Reads the identity field straight from memory without asking the state manager whether
 		/// it is loaded, because the key is filled from the object id when the instance is created.
 		/// </summary>
-		[EditorBrowsable(EditorBrowsableState.Never)]public static int OpenAccessEnhancedGetregionID(Region a)
+		[EditorBrowsable(EditorBrowsableState.Never)]public static int OpenAccessEnhancedGetregionID(Region instance)
 		{
-			return a.regionID;
+			return instance.regionID;
 		}
 		
-		[EditorBrowsable(EditorBrowsableState.Never)]public static void OpenAccessEnhancedSetregionID(Region a, int b)
+		[EditorBrowsable(EditorBrowsableState.Never)]public static void OpenAccessEnhancedSetregionID(Region instance, int value)
 		{
 			// With no state manager the object is not attached and a plain field write is enough.
 			// When it is attached, the manager receives both the old and the new value so it can
 			// track the change.
-			StateManager location0 = a.OpenAccessEnhancedStateManager;
-			if ((object)location0 != null)
+			StateManager stateManager = instance.OpenAccessEnhancedStateManager;
+			if (stateManager != null)
 			{
-				location0.setIntField(a, 1 + OpenAccessEnhancedInheritedFieldCount, a.regionID, b);
+				stateManager.setIntField(instance, 1 + OpenAccessEnhancedInheritedFieldCount, instance.regionID, value);
 			}
 			else
 			{
-				a.regionID = (int)b;
+				instance.regionID = value;
 			}
 		}
 		
-		[EditorBrowsable(EditorBrowsableState.Never)]public static string OpenAccessEnhancedGetregionDescription(Region a)
+		[EditorBrowsable(EditorBrowsableState.Never)]public static string OpenAccessEnhancedGetregionDescription(Region instance)
 		{
 			// The state manager is consulted only when the flags are positive and the slot is not
 			// yet loaded. Otherwise the field is returned as it stands; for example, a clone with
 			// flags set to 1 and no manager returns its own copy.
-			if ((a.OpenAccessEnhancedFlags > 0))
+			if ((instance.OpenAccessEnhancedFlags > 0))
 			{
-				StateManager location1 = a.OpenAccessEnhancedStateManager;
-				if ((object)location1 != null)
+				StateManager stateManager = instance.OpenAccessEnhancedStateManager;
+				if (stateManager != null)
 				{
-					int id = 0 + OpenAccessEnhancedInheritedFieldCount;
-					if ((!location1.isLoaded(a, id)))
+					int fieldIndex = 0 + OpenAccessEnhancedInheritedFieldCount;
+					if ((!stateManager.isLoaded(instance, fieldIndex)))
 					{
-						return location1.getStringField(a, id, a.regionDescription);
+						return stateManager.getStringField(instance, fieldIndex, instance.regionDescription);
 					}
 				}
 			}
-			return a.regionDescription;
+			return instance.regionDescription;
 		}
 		
-		[EditorBrowsable(EditorBrowsableState.Never)]public static void OpenAccessEnhancedSetregionDescription(Region a, string b)
+		[EditorBrowsable(EditorBrowsableState.Never)]public static void OpenAccessEnhancedSetregionDescription(Region instance, string value)
 		{
 			// Flags of 0 mean the write goes straight to the field. Any non-zero value routes the
 			// write through the manager when one is attached.
-			if ((a.OpenAccessEnhancedFlags != 0))
+			if ((instance.OpenAccessEnhancedFlags != 0))
 			{
-				StateManager location2 = a.OpenAccessEnhancedStateManager;
-				if ((object)location2 != null)
+				StateManager stateManager = instance.OpenAccessEnhancedStateManager;
+				if (stateManager != null)
 				{
-					location2.setStringField(a, 0 + OpenAccessEnhancedInheritedFieldCount, a.regionDescription, b);
+					stateManager.setStringField(instance, 0 + OpenAccessEnhancedInheritedFieldCount, instance.regionDescription, value);
 				}
 				else
 				{
-					a.regionDescription = b;
+					instance.regionDescription = value;
 				}
 			}
 			else
 			{
-				a.regionDescription = b;
+				instance.regionDescription = value;
 			}
 		}
 		
@@ -103,30 +103,30 @@ namespace PersistentClasses
 		/// Unlike the description getter, this does not check the flags. Whenever a manager is
 		/// present and slot 2 is unloaded, the manager supplies the list.
 		/// </summary>
-		[EditorBrowsable(EditorBrowsableState.Never)]public static IList<Territory> OpenAccessEnhancedGetterritories(Region a)
+		[EditorBrowsable(EditorBrowsableState.Never)]public static IList<Territory> OpenAccessEnhancedGetterritories(Region instance)
 		{
-			StateManager location3 = a.OpenAccessEnhancedStateManager;
-			if ((object)location3 != null)
+			StateManager stateManager = instance.OpenAccessEnhancedStateManager;
+			if (stateManager != null)
 			{
-				int id = 2 + OpenAccessEnhancedInheritedFieldCount;
-				if ((!location3.isLoaded(a, id)))
+				int fieldIndex = 2 + OpenAccessEnhancedInheritedFieldCount;
+				if ((!stateManager.isLoaded(instance, fieldIndex)))
 				{
-					return (IList<Territory>) location3.getObjectField(a, id, a.territories);
+					return (IList<Territory>) stateManager.getObjectField(instance, fieldIndex, instance.territories);
 				}
 			}
-			return a.territories;
+			return instance.territories;
 		}
 		
-		[EditorBrowsable(EditorBrowsableState.Never)]public static void OpenAccessEnhancedSetterritories(Region a, IList<Territory> b)
+		[EditorBrowsable(EditorBrowsableState.Never)]public static void OpenAccessEnhancedSetterritories(Region instance, IList<Territory> value)
 		{
-			StateManager location4 = a.OpenAccessEnhancedStateManager;
-			if ((object)location4 != null)
+			StateManager stateManager = instance.OpenAccessEnhancedStateManager;
+			if (stateManager != null)
 			{
-				location4.setObjectField(a, 2 + OpenAccessEnhancedInheritedFieldCount, a.territories, b);
+				stateManager.setObjectField(instance, 2 + OpenAccessEnhancedInheritedFieldCount, instance.territories, value);
 			}
 			else
 			{
-				a.territories = (IList<Territory>)b;
+				instance.territories = value;
 			}
 		}
 		/// <summary>
@@ -184,10 +184,10 @@ namespace PersistentClasses
 			return OpenAccessEnhancedStateManager.isNew(this);
 		}
 		
-		[EditorBrowsable(EditorBrowsableState.Never)]public bool OpenAccessEnhancedIsDirty(string a)
+		[EditorBrowsable(EditorBrowsableState.Never)]public bool OpenAccessEnhancedIsDirty(string fieldName)
 		{
 			if ((this.OpenAccessEnhancedStateManager == null)) return false;
-			return OpenAccessEnhancedStateManager.isDirty(this, a);
+			return OpenAccessEnhancedStateManager.isDirty(this, fieldName);
 		}
 		
 		[EditorBrowsable(EditorBrowsableState.Never)]public bool OpenAccessEnhancedIsDeleted()
@@ -196,10 +196,10 @@ namespace PersistentClasses
 			return OpenAccessEnhancedStateManager.isDeleted(this);
 		}
 		
-		[EditorBrowsable(EditorBrowsableState.Never)]public void OpenAccessEnhancedMakeDirty(string a)
+		[EditorBrowsable(EditorBrowsableState.Never)]public void OpenAccessEnhancedMakeDirty(string fieldName)
 		{
 			if ((this.OpenAccessEnhancedStateManager == null)) return;
-			OpenAccessEnhancedStateManager.makeDirty(this, a);
+			OpenAccessEnhancedStateManager.makeDirty(this, fieldName);
 		}
 		
 		[EditorBrowsable(EditorBrowsableState.Never)]public IPersistenceManager OpenAccessEnhancedGetPersistenceManager()
@@ -220,35 +220,35 @@ namespace PersistentClasses
 			return OpenAccessEnhancedStateManager.getTransactionalObjectId(this);
 		}
 		
-		[EditorBrowsable(EditorBrowsableState.Never)]public virtual void OpenAccessEnhancedReplaceStateManager(StateManager a)
+		[EditorBrowsable(EditorBrowsableState.Never)]public virtual void OpenAccessEnhancedReplaceStateManager(StateManager sm)
 		{
 			// An attached object lets its current manager decide the replacement, which allows
 			// that manager to refuse or hand over ownership. Only an unattached object takes the
 			// new manager directly.
-			if ((OpenAccessEnhancedStateManager != null)) OpenAccessEnhancedStateManager = OpenAccessEnhancedStateManager.replacingStateManager(this, a); else OpenAccessEnhancedStateManager = a;
+			if ((OpenAccessEnhancedStateManager != null)) OpenAccessEnhancedStateManager = OpenAccessEnhancedStateManager.replacingStateManager(this, sm); else OpenAccessEnhancedStateManager = sm;
 		}
 		
-		[EditorBrowsable(EditorBrowsableState.Never)]public virtual void OpenAccessEnhancedReplaceField(int a)
+		[EditorBrowsable(EditorBrowsableState.Never)]public virtual void OpenAccessEnhancedReplaceField(int index)
 		{
 			// The slot number passed in is absolute. Subtracting the inherited count gives the
 			// local index used in the case labels.
-			switch ((a - OpenAccessEnhancedInheritedFieldCount))
+			switch ((index - OpenAccessEnhancedInheritedFieldCount))
 			{
 				case 0:
 					{
-						regionDescription = (string)OpenAccessEnhancedStateManager.replacingStringField(this, a);
+						regionDescription = OpenAccessEnhancedStateManager.replacingStringField(this, index);
 						break;
 					}
 
 				case 1:
 					{
-						regionID = (int)OpenAccessEnhancedStateManager.replacingIntField(this, a);
+						regionID = OpenAccessEnhancedStateManager.replacingIntField(this, index);
 						break;
 					}
 
 				case 2:
 					{
-						territories = (IList<Territory>)OpenAccessEnhancedStateManager.replacingObjectField(this, a);
+						territories = (IList<Territory>)OpenAccessEnhancedStateManager.replacingObjectField(this, index);
 						break;
 					}
 
@@ -259,25 +259,25 @@ namespace PersistentClasses
 			}
 		}
 		
-		[EditorBrowsable(EditorBrowsableState.Never)]public virtual void OpenAccessEnhancedProvideField(int a)
+		[EditorBrowsable(EditorBrowsableState.Never)]public virtual void OpenAccessEnhancedProvideField(int index)
 		{
-			switch ((a - OpenAccessEnhancedInheritedFieldCount))
+			switch ((index - OpenAccessEnhancedInheritedFieldCount))
 			{
 				case 0:
 					{
-						OpenAccessEnhancedStateManager.providedStringField(this, a, regionDescription);
+						OpenAccessEnhancedStateManager.providedStringField(this, index, regionDescription);
 						break;
 					}
 
 				case 1:
 					{
-						OpenAccessEnhancedStateManager.providedIntField(this, a, regionID);
+						OpenAccessEnhancedStateManager.providedIntField(this, index, regionID);
 						break;
 					}
 
 				case 2:
 					{
-						OpenAccessEnhancedStateManager.providedObjectField(this, a, territories);
+						OpenAccessEnhancedStateManager.providedObjectField(this, index, territories);
 						break;
 					}
 
@@ -286,7 +286,7 @@ namespace PersistentClasses
 			}
 		}
 		
-		[EditorBrowsable(EditorBrowsableState.Never)]public virtual void OpenAccessEnhancedCopyField(int a)
+		[EditorBrowsable(EditorBrowsableState.Never)]public virtual void OpenAccessEnhancedCopyField(int index)
 		{
 		}
 		
@@ -305,23 +305,23 @@ namespace PersistentClasses
 		/// <summary>
 		/// Applies each slot in the order given. An empty array does nothing.
 		/// </summary>
-		[EditorBrowsable(EditorBrowsableState.Never)]public void OpenAccessEnhancedReplaceFields(int[] a)
+		[EditorBrowsable(EditorBrowsableState.Never)]public void OpenAccessEnhancedReplaceFields(int[] indexes)
 		{
-			for (int i = 0; (i < a.Length); i = (i + 1))
+			for (int i = 0; (i < indexes.Length); i = (i + 1))
 			{
-				OpenAccessEnhancedReplaceField(a[i]);
+				OpenAccessEnhancedReplaceField(indexes[i]);
 			}
 		}
 		
-		[EditorBrowsable(EditorBrowsableState.Never)]public void OpenAccessEnhancedProvideFields(int[] a)
+		[EditorBrowsable(EditorBrowsableState.Never)]public void OpenAccessEnhancedProvideFields(int[] indexes)
 		{
-			for (int i = 0; (i < a.Length); i = (i + 1))
+			for (int i = 0; (i < indexes.Length); i = (i + 1))
 			{
-				OpenAccessEnhancedProvideField(a[i]);
+				OpenAccessEnhancedProvideField(indexes[i]);
 			}
 		}
 		
-		[EditorBrowsable(EditorBrowsableState.Never)]public void OpenAccessEnhancedCopyFields(Object a, int[] b)
+		[EditorBrowsable(EditorBrowsableState.Never)]public void OpenAccessEnhancedCopyFields(Object other, int[] indexes)
 		{
 		}
 		
@@ -330,14 +330,14 @@ namespace PersistentClasses
 			// The slot count and the three FieldInfo entries must agree with
 			// OpenAccessEnhancedGetManagedFieldCount and with the cases in the switches.
 			OpenAccessEnhancedSlotCount = 3;
-			FieldInfo[] a = new FieldInfo[3];
-			a[0] = typeof(Region).GetField("regionDescription", System.Reflection.BindingFlags.Instance | System.Reflection.BindingFlags.Public | System.Reflection.BindingFlags.NonPublic);
-			a[1] = typeof(Region).GetField("regionID", System.Reflection.BindingFlags.Instance | System.Reflection.BindingFlags.Public | System.Reflection.BindingFlags.NonPublic);
-			a[2] = typeof(Region).GetField("territories", System.Reflection.BindingFlags.Instance | System.Reflection.BindingFlags.Public | System.Reflection.BindingFlags.NonPublic);
+			FieldInfo[] fields = new FieldInfo[3];
+			fields[0] = typeof(Region).GetField("regionDescription", System.Reflection.BindingFlags.Instance | System.Reflection.BindingFlags.Public | System.Reflection.BindingFlags.NonPublic);
+			fields[1] = typeof(Region).GetField("regionID", System.Reflection.BindingFlags.Instance | System.Reflection.BindingFlags.Public | System.Reflection.BindingFlags.NonPublic);
+			fields[2] = typeof(Region).GetField("territories", System.Reflection.BindingFlags.Instance | System.Reflection.BindingFlags.Public | System.Reflection.BindingFlags.NonPublic);
 			// A null base type registers Region as a root persistent class. The new Region()
 			// instance is passed to the registry as a prototype.
-			System.Type b = null;
-			Telerik.OpenAccess.RT.PersistentClassesRegistry.RegisterType(typeof(Region), a, b, new Region());
+			System.Type baseType = null;
+			Telerik.OpenAccess.RT.PersistentClassesRegistry.RegisterType(typeof(Region), fields, baseType, new Region());
 		}
 		
 		[EditorBrowsable(EditorBrowsableState.Never)]public static int OpenAccessEnhancedGetManagedFieldCount()
@@ -347,28 +347,28 @@ namespace PersistentClasses
 			return 3 + OpenAccessEnhancedInheritedFieldCount;
 		}
 		
-		[EditorBrowsable(EditorBrowsableState.Never)]public virtual void OpenAccessEnhancedCopyKeyFieldsToObjectId(ObjectIdFieldSupplier a, object b)
+		[EditorBrowsable(EditorBrowsableState.Never)]public virtual void OpenAccessEnhancedCopyKeyFieldsToObjectId(ObjectIdFieldSupplier fieldSupplier, object oid)
 		{
 		}
 		
-		[EditorBrowsable(EditorBrowsableState.Never)]public virtual void OpenAccessEnhancedCopyKeyFieldsToObjectId(object a)
+		[EditorBrowsable(EditorBrowsableState.Never)]public virtual void OpenAccessEnhancedCopyKeyFieldsToObjectId(object oid)
 		{
-			IntIdentity b = (IntIdentity)a;
+			IntIdentity identity = (IntIdentity)oid;
 			// Always throws, because Region uses a single-field int identity. The cast runs first,
 			// so an argument of the wrong type fails with InvalidCastException instead.
 			throw new System.MemberAccessException("Called CopyKeyFieldsToOjectId with Single Field Id.");
 		}
 		
-		[EditorBrowsable(EditorBrowsableState.Never)]public virtual void OpenAccessEnhancedCopyKeyFieldsFromObjectId(ObjectIdFieldConsumer a, object b)
+		[EditorBrowsable(EditorBrowsableState.Never)]public virtual void OpenAccessEnhancedCopyKeyFieldsFromObjectId(ObjectIdFieldConsumer fieldConsumer, object oid)
 		{
 		}
 		
-		[EditorBrowsable(EditorBrowsableState.Never)]protected virtual void OpenAccessEnhancedCopyKeyFieldsFromObjectId(object a)
+		[EditorBrowsable(EditorBrowsableState.Never)]protected virtual void OpenAccessEnhancedCopyKeyFieldsFromObjectId(object oid)
 		{
-			IntIdentity b = (IntIdentity)a;
+			IntIdentity identity = (IntIdentity)oid;
 			// Fills regionID from the key of the IntIdentity, so the identity getter can read the
 			// field directly afterwards.
-			regionID = (int)((SingleFieldIdentityBase<int>)b).getKey();
+			regionID = identity.getKey();
 		}
 		
 		[EditorBrowsable(EditorBrowsableState.Never)]public virtual object OpenAccessEnhancedNewObjectIdInstance()
@@ -376,28 +376,28 @@ namespace PersistentClasses
 			return new IntIdentity(typeof(Region), regionID);
 		}
 		
-		[EditorBrowsable(EditorBrowsableState.Never)]public virtual object OpenAccessEnhancedNewObjectIdInstance(string a)
+		[EditorBrowsable(EditorBrowsableState.Never)]public virtual object OpenAccessEnhancedNewObjectIdInstance(string keyAsString)
 		{
-			return new IntIdentity(typeof(Region), a);
+			return new IntIdentity(typeof(Region), keyAsString);
 		}
 		
-		[EditorBrowsable(EditorBrowsableState.Never)]public virtual PersistenceCapable OpenAccessEnhancedNewInstance(StateManager a, object b)
+		[EditorBrowsable(EditorBrowsableState.Never)]public virtual PersistenceCapable OpenAccessEnhancedNewInstance(StateManager sm, object oid)
 		{
 			// Order matters: attach the manager first, then fetch the flags from it, then copy the
 			// key from the object id.
-			Region c = new Region();
-			c.OpenAccessEnhancedReplaceStateManager(a);
-			c.OpenAccessEnhancedReplaceFlags();
-			c.OpenAccessEnhancedCopyKeyFieldsFromObjectId(b);
-			return c;
+			Region result = new Region();
+			result.OpenAccessEnhancedReplaceStateManager(sm);
+			result.OpenAccessEnhancedReplaceFlags();
+			result.OpenAccessEnhancedCopyKeyFieldsFromObjectId(oid);
+			return result;
 		}
 		
-		[EditorBrowsable(EditorBrowsableState.Never)]public virtual PersistenceCapable OpenAccessEnhancedNewInstance(StateManager a)
+		[EditorBrowsable(EditorBrowsableState.Never)]public virtual PersistenceCapable OpenAccessEnhancedNewInstance(StateManager sm)
 		{
-			Region b = new Region();
-			b.OpenAccessEnhancedReplaceStateManager(a);
-			b.OpenAccessEnhancedReplaceFlags();
-			return b;
+			Region result = new Region();
+			result.OpenAccessEnhancedReplaceStateManager(sm);
+			result.OpenAccessEnhancedReplaceFlags();
+			return result;
 		}
 		
 		[EditorBrowsable(EditorBrowsableState.Never)]protected virtual object OpenAccessEnhancedMemberwiseClone()
@@ -405,12 +405,12 @@ namespace PersistentClasses
 			// PreSerialize runs before copying so the manager can act on this instance before its
 			// fields are duplicated.
 			OpenAccessEnhancedPreSerialize();
-			PersistentClasses.Region loc5 = (PersistentClasses.Region)MemberwiseClone();
+			PersistentClasses.Region result = (PersistentClasses.Region)MemberwiseClone();
 			// The clone is detached by clearing its manager. It keeps flags set to 1, so its
 			// getters and setters fall through to plain field access.
-			loc5.OpenAccessEnhancedFlags = 1;
-			loc5.OpenAccessEnhancedStateManager = null;
-			return loc5;
+			result.OpenAccessEnhancedFlags = 1;
+			result.OpenAccessEnhancedStateManager = null;
+			return result;
 		}
     }
 }
