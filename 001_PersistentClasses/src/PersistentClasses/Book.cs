@@ -21,42 +21,42 @@ namespace PersistentClasses
 		
 		private static readonly int OpenAccessEnhancedInheritedFieldCount;
 		private static readonly int OpenAccessEnhancedSlotCount;
-		[EditorBrowsable(EditorBrowsableState.Never)]public static int OpenAccessEnhancedGetpages(Book a)
+		[EditorBrowsable(EditorBrowsableState.Never)]public static int OpenAccessEnhancedGetpages(Book instance)
 		{
 			// Same rule as Region's description getter: the manager is asked only when the flags
 			// are positive, a manager is present and the slot is not loaded.
-			if ((a.OpenAccessEnhancedFlags > 0))
+			if ((instance.OpenAccessEnhancedFlags > 0))
 			{
-				StateManager location0 = a.OpenAccessEnhancedStateManager;
-				if ((object)location0 != null)
+				StateManager stateManager = instance.OpenAccessEnhancedStateManager;
+				if (stateManager != null)
 				{
-					int id = 0 + OpenAccessEnhancedInheritedFieldCount;
-					if ((!location0.isLoaded(a, id)))
+					int fieldIndex = 0 + OpenAccessEnhancedInheritedFieldCount;
+					if ((!stateManager.isLoaded(instance, fieldIndex)))
 					{
-						return location0.getIntField(a, id, a.pages);
+						return stateManager.getIntField(instance, fieldIndex, instance.pages);
 					}
 				}
 			}
-			return a.pages;
+			return instance.pages;
 		}
 		
-		[EditorBrowsable(EditorBrowsableState.Never)]public static void OpenAccessEnhancedSetpages(Book a, int b)
+		[EditorBrowsable(EditorBrowsableState.Never)]public static void OpenAccessEnhancedSetpages(Book instance, int value)
 		{
-			if ((a.OpenAccessEnhancedFlags != 0))
+			if ((instance.OpenAccessEnhancedFlags != 0))
 			{
-				StateManager location1 = a.OpenAccessEnhancedStateManager;
-				if ((object)location1 != null)
+				StateManager stateManager = instance.OpenAccessEnhancedStateManager;
+				if (stateManager != null)
 				{
-					location1.setIntField(a, 0 + OpenAccessEnhancedInheritedFieldCount, a.pages, b);
+					stateManager.setIntField(instance, 0 + OpenAccessEnhancedInheritedFieldCount, instance.pages, value);
 				}
 				else
 				{
-					a.pages = (int)b;
+					instance.pages = value;
 				}
 			}
 			else
 			{
-				a.pages = (int)b;
+				instance.pages = value;
 			}
 		}
 		
@@ -81,43 +81,43 @@ namespace PersistentClasses
 			set { OpenAccessEnhancedSetpages(this,value); }
 		}
 		
-		[EditorBrowsable(EditorBrowsableState.Never)]public override void OpenAccessEnhancedReplaceField(int a)
+		[EditorBrowsable(EditorBrowsableState.Never)]public override void OpenAccessEnhancedReplaceField(int index)
 		{
 			// For example, if Product manages 3 slots, pages is absolute slot 3 and local index 0.
 			// Lower indices become negative and fall to the base class.
-			switch ((a - OpenAccessEnhancedInheritedFieldCount))
+			switch ((index - OpenAccessEnhancedInheritedFieldCount))
 			{
 				case 0:
 					{
-						pages = (int)OpenAccessEnhancedStateManager.replacingIntField(this, a);
+						pages = OpenAccessEnhancedStateManager.replacingIntField(this, index);
 						break;
 					}
 
 				default:
 					// Lower slots belong to Product, so they are delegated to the base instead of
 					// throwing.
-					base.OpenAccessEnhancedReplaceField(a);
+					base.OpenAccessEnhancedReplaceField(index);
 					break;
 			}
 		}
 		
-		[EditorBrowsable(EditorBrowsableState.Never)]public override void OpenAccessEnhancedProvideField(int a)
+		[EditorBrowsable(EditorBrowsableState.Never)]public override void OpenAccessEnhancedProvideField(int index)
 		{
-			switch ((a - OpenAccessEnhancedInheritedFieldCount))
+			switch ((index - OpenAccessEnhancedInheritedFieldCount))
 			{
 				case 0:
 					{
-						OpenAccessEnhancedStateManager.providedIntField(this, a, pages);
+						OpenAccessEnhancedStateManager.providedIntField(this, index, pages);
 						break;
 					}
 
 				default:
-					base.OpenAccessEnhancedProvideField(a);
+					base.OpenAccessEnhancedProvideField(index);
 					break;
 			}
 		}
 		
-		[EditorBrowsable(EditorBrowsableState.Never)]public override void OpenAccessEnhancedCopyField(int a)
+		[EditorBrowsable(EditorBrowsableState.Never)]public override void OpenAccessEnhancedCopyField(int index)
 		{
 		}
 		
@@ -127,12 +127,12 @@ namespace PersistentClasses
 			// Must be set before pages' offset is used. Book's slots begin right after all of
 			// Product's slots.
 			OpenAccessEnhancedInheritedFieldCount = Product.OpenAccessEnhancedGetManagedFieldCount();
-			FieldInfo[] a = new FieldInfo[1];
-			a[0] = typeof(Book).GetField("pages", System.Reflection.BindingFlags.Instance | System.Reflection.BindingFlags.Public | System.Reflection.BindingFlags.NonPublic);
+			FieldInfo[] fields = new FieldInfo[1];
+			fields[0] = typeof(Book).GetField("pages", System.Reflection.BindingFlags.Instance | System.Reflection.BindingFlags.Public | System.Reflection.BindingFlags.NonPublic);
 			// Passing Product as the base type registers Book as its subclass, so Product's slots
 			// are part of a Book's field set.
-			System.Type b = typeof(Product);
-			Telerik.OpenAccess.RT.PersistentClassesRegistry.RegisterType(typeof(Book), a, b, new Book());
+			System.Type baseType = typeof(Product);
+			Telerik.OpenAccess.RT.PersistentClassesRegistry.RegisterType(typeof(Book), fields, baseType, new Book());
 		}
 		
 		[EditorBrowsable(EditorBrowsableState.Never)]public static int OpenAccessEnhancedGetManagedFieldCount()
@@ -141,29 +141,28 @@ namespace PersistentClasses
 			return 1 + OpenAccessEnhancedInheritedFieldCount;
 		}
 		
-		[EditorBrowsable(EditorBrowsableState.Never)]public override PersistenceCapable OpenAccessEnhancedNewInstance(StateManager a, object b)
+		[EditorBrowsable(EditorBrowsableState.Never)]public override PersistenceCapable OpenAccessEnhancedNewInstance(StateManager sm, object oid)
 		{
-			// Unlike Region, the object id argument b is ignored here, so no key fields are copied
+			// Unlike Region, the object id argument oid is ignored here, so no key fields are copied
 			// into the new instance.
-			Book c = new Book();
-			c.OpenAccessEnhancedReplaceStateManager(a);
-			c.OpenAccessEnhancedReplaceFlags();
-			return c;
+			Book result = new Book();
+			result.OpenAccessEnhancedReplaceStateManager(sm);
+			result.OpenAccessEnhancedReplaceFlags();
+			return result;
 		}
 		
-		[EditorBrowsable(EditorBrowsableState.Never)]public override PersistenceCapable OpenAccessEnhancedNewInstance(StateManager a)
+		[EditorBrowsable(EditorBrowsableState.Never)]public override PersistenceCapable OpenAccessEnhancedNewInstance(StateManager sm)
 		{
-			Book b = new Book();
-			b.OpenAccessEnhancedReplaceStateManager(a);
-			b.OpenAccessEnhancedReplaceFlags();
-			return b;
+			Book result = new Book();
+			result.OpenAccessEnhancedReplaceStateManager(sm);
+			result.OpenAccessEnhancedReplaceFlags();
+			return result;
 		}
 		
 		[EditorBrowsable(EditorBrowsableState.Never)]protected override object OpenAccessEnhancedMemberwiseClone()
 		{
 			// Detaching and the flags are handled by the base clone. Book adds nothing to it.
-			PersistentClasses.Book loc1 = (PersistentClasses.Book)base.OpenAccessEnhancedMemberwiseClone();
-			return loc1;
+			return base.OpenAccessEnhancedMemberwiseClone();
 		}
 
     }
