@@ -532,7 +532,7 @@ namespace PersistentClasses {
 		}
 
 		[EditorBrowsable(EditorBrowsableState.Never)]
-		public void OpenAccessEnhancedCopyFields(object paramobj0, int[] bitSet) {
+		public void OpenAccessEnhancedCopyFields(object other, int[] bitSet) {
 		}
 
 		[EditorBrowsable(EditorBrowsableState.Never)]
@@ -542,24 +542,24 @@ namespace PersistentClasses {
 		}
 
 		[EditorBrowsable(EditorBrowsableState.Never)]
-		public virtual void OpenAccessEnhancedCopyKeyFieldsToObjectId(global::Telerik.OpenAccess.SPI.dataobjects.ObjectIdFieldSupplier supplier, object paramobj0) {
+		public virtual void OpenAccessEnhancedCopyKeyFieldsToObjectId(global::Telerik.OpenAccess.SPI.dataobjects.ObjectIdFieldSupplier supplier, object oid) {
 		}
 		[EditorBrowsable(EditorBrowsableState.Never)]
-		public virtual void OpenAccessEnhancedCopyKeyFieldsToObjectId(object paramobj0) {
+		public virtual void OpenAccessEnhancedCopyKeyFieldsToObjectId(object oid) {
 			// The cast runs before the throw, so a non-StringIdentity argument fails with an
 			// InvalidCastException rather than with the MemberAccessException.
-			global::Telerik.OpenAccess.RT.OID.StringIdentity paramobj = (global::Telerik.OpenAccess.RT.OID.StringIdentity)paramobj0;
+			global::Telerik.OpenAccess.RT.OID.StringIdentity identity = (global::Telerik.OpenAccess.RT.OID.StringIdentity)oid;
 			throw new MemberAccessException("Called CopyKeyFieldsToOjectId with Single Field Id.");
 		}
 
 		[EditorBrowsable(EditorBrowsableState.Never)]
-		public virtual void OpenAccessEnhancedCopyKeyFieldsFromObjectId(global::Telerik.OpenAccess.SPI.dataobjects.ObjectIdFieldConsumer consumer, object paramobj0) {
+		public virtual void OpenAccessEnhancedCopyKeyFieldsFromObjectId(global::Telerik.OpenAccess.SPI.dataobjects.ObjectIdFieldConsumer consumer, object oid) {
 		}
 		[EditorBrowsable(EditorBrowsableState.Never)]
-		protected virtual void OpenAccessEnhancedCopyKeyFieldsFromObjectId(object paramobj0) {
-			global::Telerik.OpenAccess.RT.OID.StringIdentity paramobj = (global::Telerik.OpenAccess.RT.OID.StringIdentity) paramobj0;
+		protected virtual void OpenAccessEnhancedCopyKeyFieldsFromObjectId(object oid) {
+			global::Telerik.OpenAccess.RT.OID.StringIdentity identity = (global::Telerik.OpenAccess.RT.OID.StringIdentity) oid;
 			// This fills only customerID from the string key of the identity.
-			this.customerID = (string) paramobj.getKey();
+			this.customerID = identity.getKey();
 		}
 
 		[EditorBrowsable(EditorBrowsableState.Never)]
@@ -570,12 +570,12 @@ namespace PersistentClasses {
 		}
 
 		[EditorBrowsable(EditorBrowsableState.Never)]
-		public virtual object OpenAccessEnhancedNewObjectIdInstance(string paramstr) { 
-			return new global::Telerik.OpenAccess.RT.OID.StringIdentity(typeof(Customer), paramstr);
+		public virtual object OpenAccessEnhancedNewObjectIdInstance(string keyAsString) { 
+			return new global::Telerik.OpenAccess.RT.OID.StringIdentity(typeof(Customer), keyAsString);
 		}
 
 		[EditorBrowsable(EditorBrowsableState.Never)]
-		public virtual PersistenceCapable OpenAccessEnhancedNewInstance(global::Telerik.OpenAccess.SPI.dataobjects.StateManager sm, object paramobj0) { 
+		public virtual PersistenceCapable OpenAccessEnhancedNewInstance(global::Telerik.OpenAccess.SPI.dataobjects.StateManager sm, object oid) { 
 			// The order of steps matters. The manager is attached first, then the flags are read
 			// from it, then the key field is copied from the identity. Reading flags with no
 			// manager would return early and leave them at 0.
@@ -584,7 +584,7 @@ namespace PersistentClasses {
 			result.OpenAccessEnhancedReplaceFlags();
 			// The identity argument is cast to StringIdentity, so any other identity type throws
 			// an InvalidCastException here.
-			result.OpenAccessEnhancedCopyKeyFieldsFromObjectId(paramobj0);
+			result.OpenAccessEnhancedCopyKeyFieldsFromObjectId(oid);
 			return result;
 		}
 
@@ -644,7 +644,7 @@ namespace PersistentClasses {
 				if (sm != null) {
 					int managedIndex = 0 + OpenAccessEnhancedInheritedFieldCount;
 					if (!sm.isLoaded(instance, managedIndex))
-						return (string) sm.getStringField(instance, managedIndex, instance.address);
+						return sm.getStringField(instance, managedIndex, instance.address);
 				}
 			}
 			return instance.address;
@@ -676,7 +676,7 @@ namespace PersistentClasses {
 				if (sm != null) {
 					int managedIndex = 1 + OpenAccessEnhancedInheritedFieldCount;
 					if (!sm.isLoaded(instance, managedIndex))
-						return (bool) sm.getBooleanField(instance, managedIndex, instance.bool1);
+						return sm.getBooleanField(instance, managedIndex, instance.bool1);
 				}
 			}
 			return instance.bool1;
@@ -705,7 +705,7 @@ namespace PersistentClasses {
 				if (sm != null) {
 					int managedIndex = 2 + OpenAccessEnhancedInheritedFieldCount;
 					if (!sm.isLoaded(instance, managedIndex))
-						return (string) sm.getStringField(instance, managedIndex, instance.city);
+						return sm.getStringField(instance, managedIndex, instance.city);
 				}
 			}
 			return instance.city;
@@ -734,7 +734,7 @@ namespace PersistentClasses {
 				if (sm != null) {
 					int managedIndex = 3 + OpenAccessEnhancedInheritedFieldCount;
 					if (!sm.isLoaded(instance, managedIndex))
-						return (string) sm.getStringField(instance, managedIndex, instance.companyName);
+						return sm.getStringField(instance, managedIndex, instance.companyName);
 				}
 			}
 			return instance.companyName;
@@ -763,7 +763,7 @@ namespace PersistentClasses {
 				if (sm != null) {
 					int managedIndex = 4 + OpenAccessEnhancedInheritedFieldCount;
 					if (!sm.isLoaded(instance, managedIndex))
-						return (string) sm.getStringField(instance, managedIndex, instance.contactName);
+						return sm.getStringField(instance, managedIndex, instance.contactName);
 				}
 			}
 			return instance.contactName;
@@ -792,7 +792,7 @@ namespace PersistentClasses {
 				if (sm != null) {
 					int managedIndex = 5 + OpenAccessEnhancedInheritedFieldCount;
 					if (!sm.isLoaded(instance, managedIndex))
-						return (string) sm.getStringField(instance, managedIndex, instance.contactTitle);
+						return sm.getStringField(instance, managedIndex, instance.contactTitle);
 				}
 			}
 			return instance.contactTitle;
@@ -821,7 +821,7 @@ namespace PersistentClasses {
 				if (sm != null) {
 					int managedIndex = 6 + OpenAccessEnhancedInheritedFieldCount;
 					if (!sm.isLoaded(instance, managedIndex))
-						return (string) sm.getStringField(instance, managedIndex, instance.country);
+						return sm.getStringField(instance, managedIndex, instance.country);
 				}
 			}
 			return instance.country;
@@ -850,7 +850,7 @@ namespace PersistentClasses {
 				if (sm != null) {
 					int managedIndex = 9 + OpenAccessEnhancedInheritedFieldCount;
 					if (!sm.isLoaded(instance, managedIndex))
-						return (string) sm.getStringField(instance, managedIndex, instance.fax);
+						return sm.getStringField(instance, managedIndex, instance.fax);
 				}
 			}
 			return instance.fax;
@@ -879,7 +879,7 @@ namespace PersistentClasses {
 				if (sm != null) {
 					int managedIndex = 11 + OpenAccessEnhancedInheritedFieldCount;
 					if (!sm.isLoaded(instance, managedIndex))
-						return (string) sm.getStringField(instance, managedIndex, instance.phone);
+						return sm.getStringField(instance, managedIndex, instance.phone);
 				}
 			}
 			return instance.phone;
@@ -908,7 +908,7 @@ namespace PersistentClasses {
 				if (sm != null) {
 					int managedIndex = 12 + OpenAccessEnhancedInheritedFieldCount;
 					if (!sm.isLoaded(instance, managedIndex))
-						return (string) sm.getStringField(instance, managedIndex, instance.postalCode);
+						return sm.getStringField(instance, managedIndex, instance.postalCode);
 				}
 			}
 			return instance.postalCode;
@@ -937,7 +937,7 @@ namespace PersistentClasses {
 				if (sm != null) {
 					int managedIndex = 13 + OpenAccessEnhancedInheritedFieldCount;
 					if (!sm.isLoaded(instance, managedIndex))
-						return (string) sm.getStringField(instance, managedIndex, instance.region);
+						return sm.getStringField(instance, managedIndex, instance.region);
 				}
 			}
 			return instance.region;
