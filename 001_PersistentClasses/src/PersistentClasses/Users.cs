@@ -332,19 +332,19 @@ namespace PersistentClasses {
 				case 0:
 					// Pulls the value for this slot from the state manager into the raw field,
 					// bypassing change tracking.
-					email = (string)(OpenAccessEnhancedStateManager.replacingStringField(this, no));
+					email = OpenAccessEnhancedStateManager.replacingStringField(this, no);
 					break;
 				case 1:
-					image = (string)(OpenAccessEnhancedStateManager.replacingStringField(this, no));
+					image = OpenAccessEnhancedStateManager.replacingStringField(this, no);
 					break;
 				case 2:
-					name = (string)(OpenAccessEnhancedStateManager.replacingStringField(this, no));
+					name = OpenAccessEnhancedStateManager.replacingStringField(this, no);
 					break;
 				case 3:
 					products = (IList<RadProducts>)(OpenAccessEnhancedStateManager.replacingObjectField(this, no));
 					break;
 				case 4:
-					userId = (int)(OpenAccessEnhancedStateManager.replacingIntField(this, no));
+					userId = OpenAccessEnhancedStateManager.replacingIntField(this, no);
 					break;
 				default:
 				throw new System.MemberAccessException("Internal error: struct slot access (replaceField_invalidSlotNumber, slot=-1)");
@@ -440,8 +440,7 @@ namespace PersistentClasses {
 		static Users ()
 		{
 			OpenAccessEnhancedSlotCount = 5;
-			int arrayLength = 5;
-			System.Reflection.FieldInfo[] arrayOfFieldInfos = new System.Reflection.FieldInfo[arrayLength];
+			System.Reflection.FieldInfo[] arrayOfFieldInfos = new System.Reflection.FieldInfo[5];
  
 			arrayOfFieldInfos[0] = typeof(Users).GetField("email", System.Reflection.BindingFlags.Instance | System.Reflection.BindingFlags.NonPublic);
 			arrayOfFieldInfos[1] = typeof(Users).GetField("image", System.Reflection.BindingFlags.Instance | System.Reflection.BindingFlags.NonPublic);
