@@ -105,7 +105,7 @@ namespace PersistentClasses {
                 StateManager stateManager = instance.OpenAccessEnhancedStateManager;
                 if (stateManager != null) {
                     int fieldIndex = 3 + OpenAccessEnhancedInheritedFieldCount;
-                    if ( !stateManager.isLoaded(instance, fieldIndex)) return ((string)(stateManager.getStringField(instance, fieldIndex, instance.receiver)));
+                    if ( !stateManager.isLoaded(instance, fieldIndex)) return stateManager.getStringField(instance, fieldIndex, instance.receiver);
                 }
             }
             return instance.receiver;
@@ -129,7 +129,7 @@ namespace PersistentClasses {
                 StateManager stateManager = instance.OpenAccessEnhancedStateManager;
                 if (stateManager != null) {
                     int fieldIndex = 4 + OpenAccessEnhancedInheritedFieldCount;
-                    if ( !stateManager.isLoaded(instance, fieldIndex)) return ((string)(stateManager.getStringField(instance, fieldIndex, instance.sender)));
+                    if ( !stateManager.isLoaded(instance, fieldIndex)) return stateManager.getStringField(instance, fieldIndex, instance.sender);
                 }
             }
             return instance.sender;
@@ -153,7 +153,7 @@ namespace PersistentClasses {
                 StateManager stateManager = instance.OpenAccessEnhancedStateManager;
                 if (stateManager != null) {
                     int fieldIndex = 5 + OpenAccessEnhancedInheritedFieldCount;
-                    if ( !stateManager.isLoaded(instance, fieldIndex)) return ((string)(stateManager.getStringField(instance, fieldIndex, instance.text)));
+                    if ( !stateManager.isLoaded(instance, fieldIndex)) return stateManager.getStringField(instance, fieldIndex, instance.text);
                 }
             }
             return instance.text;
@@ -177,7 +177,7 @@ namespace PersistentClasses {
                 StateManager stateManager = instance.OpenAccessEnhancedStateManager;
                 if (stateManager != null) {
                     int fieldIndex = 6 + OpenAccessEnhancedInheritedFieldCount;
-                    if ( !stateManager.isLoaded(instance, fieldIndex)) return ((string)(stateManager.getStringField(instance, fieldIndex, instance.title)));
+                    if ( !stateManager.isLoaded(instance, fieldIndex)) return stateManager.getStringField(instance, fieldIndex, instance.title);
                 }
             }
             return instance.title;
@@ -201,7 +201,7 @@ namespace PersistentClasses {
                 StateManager stateManager = instance.OpenAccessEnhancedStateManager;
                 if (stateManager != null) {
                     int fieldIndex = 7 + OpenAccessEnhancedInheritedFieldCount;
-                    if ( !stateManager.isLoaded(instance, fieldIndex)) return ((int)(stateManager.getIntField(instance, fieldIndex, instance.userId)));
+                    if ( !stateManager.isLoaded(instance, fieldIndex)) return stateManager.getIntField(instance, fieldIndex, instance.userId);
                 }
             }
             return instance.userId;
@@ -397,13 +397,11 @@ namespace PersistentClasses {
             // default case and throws.
             switch (index - OpenAccessEnhancedInheritedFieldCount) {
                 case 0:
-                    Messages target = this;
                     // date1 is a non-nullable DateTime, so a null from the manager leaves the
                     // current value in place. Unboxing null would throw.
-                    object fieldValue = ((object)(this.OpenAccessEnhancedStateManager.replacingObjectField(this, index)));
-                    if ( !( ((fieldValue == null)
-                                == true))) {
-                        target.date1 = ((System.DateTime)(fieldValue));
+                    object fieldValue = this.OpenAccessEnhancedStateManager.replacingObjectField(this, index);
+                    if (fieldValue != null) {
+                        this.date1 = ((System.DateTime)(fieldValue));
                     }
                     break;
                 case 1:
@@ -544,7 +542,7 @@ namespace PersistentClasses {
         [EditorBrowsable(EditorBrowsableState.Never)]
         protected virtual void OpenAccessEnhancedCopyKeyFieldsFromObjectId(object oid) {
             IntIdentity identity = ((IntIdentity)(oid));
-            this.messageId = ((int)(identity.getKey()));
+            this.messageId = identity.getKey();
         }
         
         [EditorBrowsable(EditorBrowsableState.Never)]
